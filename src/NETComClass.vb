@@ -229,4 +229,34 @@ Imports System.Windows.Forms.Design
             Event_Action = MyBase.Event_Action
         End Get
     End Property
+
+    Public Class MenuSystemPropPropertyDescriptor
+        Inherits LMWebCreatorKernelRes11.GlobalizedPropertyDescriptor
+
+        Private m_menusystem As LMHypMenuSystemWRP11.CLMMenuSystem
+
+        Public Sub New(ByRef basePropertyDescriptor As PropertyDescriptor, ByVal menusystem As LMHypMenuSystemWRP11.CLMMenuSystem)
+            MyBase.New(basePropertyDescriptor)
+            m_menusystem = menusystem
+        End Sub
+
+        Public Overrides ReadOnly Property IsReadOnly As Boolean
+            Get
+                Select Case basePropertyDescriptor.Name
+                    Case "FrameColor" : If m_menusystem.frameStyle = 0 Then Return True
+                    ' Frame width is editable only for style 1, while frame colour stays editable
+                    ' for every non-zero style.
+                    Case "FrameWidth" : If m_menusystem.frameStyle <> 1 Then Return True
+                    Case "DimRootWidth" : If m_menusystem.sizingRoot <> 1 Then Return True
+                    Case "DimRootHeight" : If m_menusystem.sizingRoot <> 1 Then Return True
+                    Case "DimSubWidth" : If m_menusystem.sizingSub <> 1 Then Return True
+                    Case "DimSubHeight" : If m_menusystem.sizingSub <> 1 Then Return True
+                End Select
+                ' A match can only force read-only; when a setting is relevant, the base
+                ' descriptor's rule still decides.
+                Return MyBase.IsReadOnly
+
+            End Get
+        End Property
+    End Class
 End Class
