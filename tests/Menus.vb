@@ -33,3 +33,36 @@ Module Menus
         Return String.Join(vbLf, lines)
     End Function
 End Module
+
+''' <summary>Joins the plug-in to a menu as the host does, and drives its modal dialogs.</summary>
+Module Plugin
+    Function NewPlugin(ByVal menu As CLMMenuSystem, Optional ByVal grid As PropertyGrid = Nothing) As Object
+        Reflection.Assembly.Load("LMWebCreatorMenuSystemRes11")
+        Dim p As Object = CreateObject("LMWebCreatorMenuSystemRes11.NETComClass")
+        p.SetObject(menu)
+        Dim kernel As CLMKernel = Nothing
+        menu.GetKernel(kernel)
+        p.Init(kernel, grid)
+        Return p
+    End Function
+
+    ''' <summary>Runs action on the first open form of type T once the modal loop is idle.</summary>
+    Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        Dim handler As EventHandler = Nothing
+        handler = Sub(s, e)
+                      Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                      If f Is Nothing OrElse Not f.Visible Then Return
+                      RemoveHandler Application.Idle, handler
+                      action(f)
+                  End Sub
+        AddHandler Application.Idle, handler
+    End Sub
+
+    Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    Sub Click(ByVal parent As Control, ByVal name As String)
+        Find(Of Button)(parent, name).PerformClick()
+    End Sub
+End Module
