@@ -247,7 +247,7 @@ Public Class FormMenuSystem2
             ' MenuTemplates folder under the first free name. For example, if CustomMenu001.LMT
             ' exists, it becomes CustomMenu002.LMT.
             If Me.m_template.TemplateFilename.Contains(m_kernel.ScnPath) = False Then
-                strX = m_kernel.ScnPath + "MenuTemplates\"
+                strX = m_kernel.ScnPath + "MenuTemplates/"
                 System.IO.Directory.CreateDirectory(strX)
                 Dim ix As Integer = 1
                 Dim strFileName As String = ""

@@ -64,14 +64,14 @@ Partial Public Class FormSelectMenu
 
     End Sub 'New
 
-    Public Property PathUtilities() As Object
+    Public Property PathUtilities() As Object = New ClassPathUtilities
 
     Protected Overrides Sub OnActivated(ByVal e As EventArgs)
         'If not initialized, do it now
         If Not m_blnInitDone Then
             Dim fi As New System.IO.FileInfo(Application.ExecutablePath)
-            ' The trailing backslash is needed because "Lib\..." is appended directly.
-            apppath = fi.Directory.FullName & "\"
+            ' The trailing separator is needed because "Lib/..." is appended directly.
+            apppath = fi.Directory.FullName & "/"
             RefreshDlg()
             m_blnInitDone = True
         End If
@@ -149,9 +149,8 @@ Partial Public Class FormSelectMenu
                         global_thumb_filename = "NULL"
                     End If
 
-                    ' PathUtilities is a late-bound Object that the constructor never sets. It
-                    ' must be assigned before the first activation, or this call throws and
-                    ' the file adds nothing.
+                    ' PathUtilities is the host's path helper: a relative name is read from the
+                    ' executable's folder.
                     global_thumb_filename = PathUtilities.FileToAbsolutePath(apppath, global_thumb_filename)
 
 
@@ -224,11 +223,11 @@ Partial Public Class FormSelectMenu
 
         ' The StreamReader in LoadFile is opened outside its Try, so this file must exist or
         ' the exception leaves RefreshDlg.
-        LoadFile(apppath & "Lib\default.lml")
+        LoadFile(apppath & "Lib/default.lml")
 
         Try
             Dim libfilename As String
-            For Each libfilename In Directory.GetFiles(apppath & "Lib\", "*.lml")
+            For Each libfilename In Directory.GetFiles(apppath & "Lib/", "*.lml")
                 ' default.lml was already read above. The test ignores case and also skips any
                 ' name that merely ends in "default.lml".
                 If Not libfilename.ToLower().EndsWith("default.lml") Then

@@ -156,7 +156,7 @@ Partial Public Class TabMenuSystem
             ' A template outside the project folder is saved as a new file inside it, so the
             ' library file is not overwritten.
             If Not (m_template.TemplateFilename.Contains(m_kernel.ScnPath)) Then
-                Dim foldname As String = m_kernel.ScnPath & "MenuTemplates\"
+                Dim foldname As String = m_kernel.ScnPath & "MenuTemplates/"
                 System.IO.Directory.CreateDirectory(foldname)
 
                 Dim fileindex As Integer = 1

@@ -17,8 +17,6 @@ Public Class UCItemEditor
         Dim Y As Integer
     End Structure
 
-    Private Declare Function ClientToScreen Lib "user32.dll" (ByVal hwnd As Integer, ByRef lpPoint As POINTAPI) As Integer
-
     ''' <summary>
     ''' One node of the edited menu. root holds the top-level items; bidon marks an add placeholder.
     ''' Each non-root node owns one panel on the shared drawing panel.
@@ -453,7 +451,9 @@ Public Class UCItemEditor
             mpt.X = m_panel.Width - 18
             mpt.Y = 0
 
-            ClientToScreen(m_panel.Handle.ToInt32, mpt)
+            Dim screenPoint As Point = m_panel.PointToScreen(New Point(mpt.X, mpt.Y))
+            mpt.X = screenPoint.X
+            mpt.Y = screenPoint.Y
 
             If Control.MousePosition.X >= mpt.X And Control.MousePosition.X <= mpt.X + 18 _
                 And Control.MousePosition.Y >= mpt.Y And Control.MousePosition.Y <= mpt.Y + m_panel.Height Then

@@ -9,10 +9,6 @@ Imports LMWebCreatorKernelRes11
 Public Class UCItemStyle
 
 #Region "FONT DECLARATION"
-    ''' <summary>
-    ''' GDI index for vertical logical pixels per inch, used for point/pixel conversion.
-    ''' </summary>
-    Private Const LOGPIXELSY = 90
     Private Const FW_BOLD = 700
 
     ''' <summary>
@@ -37,9 +33,6 @@ Public Structure LOGFONT
         Dim lfFaceName As String   'length:LF_FACESIZE
     End Structure
 
-    Public Declare Auto Function GetDeviceCaps Lib "gdi32.dll" (ByVal hDC As IntPtr, ByVal nIndex As Integer) As Integer
-    Public Declare Function GetDC Lib "User32.dll" (ByVal hwnd As IntPtr) As Integer
-    Public Declare Function ReleaseDC Lib "User32.dll" (ByVal hwnd As IntPtr, ByVal hDC As IntPtr) As Integer
 #End Region
 
 #Region "VARIABLE DECLARATION"
@@ -322,9 +315,9 @@ Public Structure LOGFONT
         cboFontFace.Text = lffont.lfFaceName
         Dim nLogPixX As Integer
 
-        Dim hdcScreen As IntPtr = GetDC(IntPtr.Zero)
-        nLogPixX = GetDeviceCaps(hdcScreen, LOGPIXELSY)
-        ReleaseDC(IntPtr.Zero, hdcScreen)
+        Using screenGraphics As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            nLogPixX = screenGraphics.DpiY
+        End Using
         ' Stored height is negative pixels; points = -lfHeight * 72 / dpi, e.g. -16 at 96 dpi
         ' gives 12. A fractional result is shown as is, e.g. -13 at 96 dpi gives 9.75.
         cboFontSize.Text = (-lffont.lfHeight * 72) / nLogPixX
@@ -588,9 +581,9 @@ Public Structure LOGFONT
     Public Sub FillLogfontStruct(ByRef lf As LOGFONT)
         Dim nLogPixX As Integer
 
-        Dim hdcScreen As IntPtr = GetDC(IntPtr.Zero)
-        nLogPixX = GetDeviceCaps(hdcScreen, LOGPIXELSY)
-        ReleaseDC(IntPtr.Zero, hdcScreen)
+        Using screenGraphics As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            nLogPixX = screenGraphics.DpiY
+        End Using
         ' Reverse of the fill step: 12 points at 96 dpi gives -16. The Double is rounded into the
         ' Integer field, so 10 points gives -13. CDbl throws when the size box is empty or not a
         ' number.
