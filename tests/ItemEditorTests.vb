@@ -1,4 +1,20 @@
 Public Class ItemEditorTests
+    Private Shared Function Editor(ByVal menu As CLMMenuSystem) As UCItemEditor
+        Dim container As Panel = Shown(New Panel With {.AutoScroll = True})
+        Dim e As New UCItemEditor
+        container.Controls.Add(e)
+        e.Init(menu, container)
+        Return e
+    End Function
+
+    Private Shared Function Item(ByVal ParamArray path() As Integer) As UCItemEditor.MIstruct
+        Dim mi As UCItemEditor.MIstruct = UCItemEditor.MIstruct.root
+        For Each i As Integer In path
+            mi = mi.children(i)
+        Next
+        Return mi
+    End Function
+
     <Fact>
     Sub CommitWritesBackTheItemsThatInitRead()
         Dim menu As CLMMenuSystem = NewMenu("0|Home|home.pag", "1|News|news.pag", "1|Events", "0|Contact|mailto:me@example.org")
@@ -7,5 +23,45 @@ Public Class ItemEditorTests
             editor.CommitItemsToMenuSystem()
         End Using
         Assert.Equal("0 Home 1 home.pag" & vbLf & "1 News 1 news.pag" & vbLf & "1 Events 2" & vbLf & "0 Contact 2 mailto:me@example.org", Describe(menu))
+    End Sub
+
+    <Fact>
+    Sub AClickOnThePlaceholderAddsAnItem()
+        Dim menu As CLMMenuSystem = NewMenu()
+        Editor(menu)
+        ClickItem(Item(1))
+        Assert.Equal("MenuItem1", Item(1).itemID)
+        Assert.False(Item(1).bidon)
+        Assert.True(Item(2).bidon)
+        Assert.True(Item(1, 1).bidon)
+        Assert.Equal("0 MenuItem1 1", Describe(menu))
+    End Sub
+
+    <Fact>
+    Sub AClickInTheDeleteStripRemovesTheItemWithItsBranch()
+        Dim menu As CLMMenuSystem = NewMenu("0|Home", "1|News", "0|Contact")
+        Editor(menu)
+        ClickItem(Item(1), New Point(Item(1).m_panel.Width - 9, 5))
+        Assert.Equal("0 Contact 1", Describe(menu))
+    End Sub
+
+    <Fact>
+    Sub ADropMovesTheItemBeforeTheTarget()
+        Dim menu As CLMMenuSystem = NewMenu("0|Home", "1|News", "0|Contact")
+        Editor(menu)
+        Raise(Item(1).m_panel, "OnDragDrop", Drag("Contact"))
+        Assert.Equal("0 Contact 1" & vbLf & "0 Home 2" & vbLf & "1 News 1", Describe(menu))
+    End Sub
+
+    <Fact>
+    Sub ADropOntoTheItemsOwnDescendantIsRefused()
+        Dim menu As CLMMenuSystem = NewMenu("0|Home", "1|News", "0|Contact")
+        Editor(menu)
+        Dim ontoChild As DragEventArgs = Drag("Home")
+        Raise(Item(1, 1).m_panel, "OnDragEnter", ontoChild)
+        Assert.Equal(DragDropEffects.None, ontoChild.Effect)
+        Dim ontoSibling As DragEventArgs = Drag("Home")
+        Raise(Item(2).m_panel, "OnDragEnter", ontoSibling)
+        Assert.Equal(DragDropEffects.Move, ontoSibling.Effect)
     End Sub
 End Class

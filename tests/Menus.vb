@@ -66,3 +66,34 @@ Module Plugin
         Find(Of Button)(parent, name).PerformClick()
     End Sub
 End Module
+
+''' <summary>Raises a control's events as Windows Forms does for a click, a drag or an activation.</summary>
+Module Events
+    Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        Dim t As Type = target.GetType()
+        Dim m As Reflection.MethodInfo = Nothing
+        While m Is Nothing
+            m = t.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        End While
+        m.Invoke(target, New Object() {e})
+    End Sub
+
+    ''' <summary>A mouse click on an item of the editor, at a point of its panel or away from it.</summary>
+    Sub ClickItem(ByVal item As UCItemEditor.MIstruct, Optional ByVal at As Point? = Nothing)
+        Cursor.Position = If(at.HasValue, item.m_panel.PointToScreen(at.Value), Point.Empty)
+        Raise(item.m_panel, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+
+    Function Drag(ByVal itemID As String) As DragEventArgs
+        Return New DragEventArgs(New DataObject(DataFormats.Text, itemID), 0, 0, 0, DragDropEffects.Move, DragDropEffects.None)
+    End Function
+
+    Function Shown(Of T As Control)(ByVal control As T) As T
+        Dim f As New Form With {.Size = New Size(600, 400)}
+        control.Dock = DockStyle.Fill
+        f.Controls.Add(control)
+        f.Show()
+        Return control
+    End Function
+End Module
