@@ -60,6 +60,14 @@ Imports System.Windows.Forms.Design
         MyBase.Init(_kernel, _propertygrid)
     End Sub
 
+    ''' <summary>
+    ''' The menu system's own settings are shown through MenuSystemPropPropertyDescriptor, which
+    ''' makes those that its frame and sizing styles leave unused read-only.
+    ''' </summary>
+    Protected Overrides Function WrapObjectProperty(ByVal pd As PropertyDescriptor) As PropertyDescriptor
+        Return New MenuSystemPropPropertyDescriptor(pd, m_object)
+    End Function
+
     Public Function ModifyDialog(ByRef menusystemparam As System.Object, ByVal lang As String) As Boolean
         ' The form receives "zh-TW" in place of the host's "cht-TW" code.
         If lang = "cht-TW" Then
