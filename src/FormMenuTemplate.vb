@@ -35,8 +35,4 @@ Public Class FormMenuTemplate
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
-
-    Private Sub butCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCancel.Click
-        Me.Close()
-    End Sub
 End Class
