@@ -1,6 +1,7 @@
 Public Class LinkTests
-    <Fact>
-    Sub SelectingAnItemShowsItsLink()
+    Private Shared ReadOnly s_expected As String() = {"mailto:me@example.org", "http://example.org", "home.pag#ANCHOR_top", "GADGET : Counter", "somewhere"}
+
+    Private Shared Function LinkMenu() As CLMMenuSystem
         Dim menu As CLMMenuSystem = NewMenu("0|Mail|mailto:me@example.org", "0|Web|http://example.org", "0|Page|home.pag",
                                             "0|Gadget|GADGET", "0|Other|somewhere")
         Dim kernel As CLMKernel = Nothing
@@ -14,13 +15,33 @@ Public Class LinkTests
         menu.GetMenuSystemItem(3, item)
         item.GetBranch(b)
         b.GadgetID = 2
+        Return menu
+    End Function
 
-        Dim tab As TabMenuSystem = Shown(New TabMenuSystem(menu, "en-US"))
+    ''' <summary>Clicks each top-level item in turn and reads the link box.</summary>
+    Private Shared Function LinksShownIn(ByVal view As Control) As List(Of String)
         Dim links As New List(Of String)
         For i As Integer = 1 To 5
             ClickItem(UCItemEditor.MIstruct.root.children(i))
-            links.Add(Find(Of TextBox)(tab, "txtLink").Text)
+            links.Add(Find(Of TextBox)(view, "txtLink").Text)
         Next
-        Assert.Equal({"mailto:me@example.org", "http://example.org", "home.pag#ANCHOR_top", "GADGET : Counter", "somewhere"}, links)
+        Return links
+    End Function
+
+    <Fact>
+    Sub ThePanelShowsTheSelectedItemsLink()
+        Assert.Equal(s_expected, LinksShownIn(Shown(New TabMenuSystem(LinkMenu(), "en-US"))))
+    End Sub
+
+    <Fact>
+    Sub TheDialogShowsTheSelectedItemsLink()
+        Dim menu As CLMMenuSystem = LinkMenu()
+        Dim links As List(Of String) = Nothing
+        WhenShown(Of FormMenuSystem2)(Sub(f)
+                                          links = LinksShownIn(f)
+                                          Click(f, "ButCancel")
+                                      End Sub)
+        NewPlugin(menu).ModifyDialog(menu, "en-US")
+        Assert.Equal(s_expected, links)
     End Sub
 End Class
