@@ -51,6 +51,9 @@ Public Class ItemEditorTests
         Editor(menu)
         Raise(Item(1).m_panel, "OnDragDrop", Drag("Contact"))
         Assert.Equal("0 Contact 1" & vbLf & "0 Home 2" & vbLf & "1 News 1", Describe(menu))
+        Dim kernel As CLMKernel = Nothing
+        menu.GetKernel(kernel)
+        Assert.Equal(1, kernel.UndoCount)
     End Sub
 
     <Fact>
