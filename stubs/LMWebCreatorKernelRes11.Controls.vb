@@ -217,7 +217,7 @@ Namespace LMWebCreatorKernelRes11
         ''' <summary>A rooted name comes back unchanged; any other is joined to basePath.</summary>
         Public Function FileToAbsolutePath(ByVal basePath As String, ByVal fileName As String) As String
             Dim f As String = fileName.Replace("\"c, Path.DirectorySeparatorChar)
-            If Path.IsPathRooted(fileName) OrElse Path.IsPathRooted(f) Then Return fileName
+            If Path.IsPathRooted(f) Then Return fileName
             Return Path.Combine(basePath, f)
         End Function
     End Class
