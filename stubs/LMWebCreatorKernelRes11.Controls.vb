@@ -113,26 +113,43 @@ Namespace LMWebCreatorKernelRes11
         End Sub
     End Class
 
-    ''' <summary>The host's link dialog: a text box for the link.</summary>
+    ''' <summary>The host's link dialog: the link, its parameter and a gadget from the kernel's list.</summary>
     Public Class FormBranch
         Inherits FormOkCancel
 
         Private m_branch As CLMBranch
+        Private m_gadgetIds() As Integer = {}
         Private txtLink As New TextBox With {.Dock = DockStyle.Top}
+        Private txtParameter As New TextBox With {.Dock = DockStyle.Top}
+        Private WithEvents cboGadget As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
 
         Public Sub New(ByVal lang As String, ByVal kernel As CLMKernel)
             Text = "Link"
-            Height = 110
-            Controls.Add(txtLink)
+            Height = 200
+            Controls.AddRange(New Control() {cboGadget, New Label With {.Text = "Gadget", .Dock = DockStyle.Top},
+                txtParameter, New Label With {.Text = "Parameter", .Dock = DockStyle.Top},
+                txtLink, New Label With {.Text = "Link", .Dock = DockStyle.Top}})
         End Sub
 
         Public Sub SetKernelBranch(ByVal kernel As CLMKernel, ByVal branch As CLMBranch)
             m_branch = branch
+            Dim names() As String = {}
+            kernel.GetListGadget(m_gadgetIds, names)
+            cboGadget.Items.Add("(none)")
+            cboGadget.Items.AddRange(names)
+            cboGadget.SelectedIndex = Array.IndexOf(m_gadgetIds, branch.GadgetID) + 1
             txtLink.Text = branch.LinkTo
+            txtParameter.Text = branch.Parameter
+        End Sub
+
+        Private Sub cboGadget_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cboGadget.SelectionChangeCommitted
+            If cboGadget.SelectedIndex > 0 Then txtLink.Text = "GADGET"
         End Sub
 
         Private Sub butOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butOK.Click
             m_branch.LinkTo = txtLink.Text
+            m_branch.Parameter = txtParameter.Text
+            m_branch.GadgetID = If(cboGadget.SelectedIndex > 0, m_gadgetIds(cboGadget.SelectedIndex - 1), 0)
         End Sub
     End Class
 

@@ -102,8 +102,8 @@ Module Host
             m_menu.GetMenuSystemItem(i, item)
             Dim b As CLMBranch = Nothing
             item.GetBranch(b)
-            Console.WriteLine("{0}{1} level={2} ""{3}"" relpos={4} link={5} gadget={6}", New String(" "c, 2 * item.Indentation),
-                              item.LogicalName, item.Indentation, item.CaptionNormal, item.RelPos, b.LinkTo, b.GadgetID)
+            Console.WriteLine("{0}{1} level={2} ""{3}"" relpos={4} link={5} param={6} gadget={7}", New String(" "c, 2 * item.Indentation),
+                              item.LogicalName, item.Indentation, item.CaptionNormal, item.RelPos, b.LinkTo, b.Parameter, b.GadgetID)
         Next
     End Sub
 End Module
