@@ -123,7 +123,7 @@ Namespace LMHypMenuSystemWRP11
         <DataMember> Public borderWidth As Integer
         <DataMember> Private m_fontInts() As Integer = {-13, 0, 0, 0, 400}
         <DataMember> Private m_fontBytes() As Byte = {0, 0, 0, 1, 0, 0, 0, 0}
-        <DataMember> Private m_faceName As String = "Arial"
+        <DataMember> Private m_faceName As String = "DejaVu Sans"
         <DataMember> Private m_backImages() As String = {"", "", ""}
         <DataMember> Private m_masks() As List(Of String()) = {New List(Of String()), New List(Of String()), New List(Of String())}
 

@@ -153,13 +153,16 @@ Namespace LMWebCreatorKernelRes11
         End Sub
     End Class
 
-    ''' <summary>The host's mask dialog: a list of masks, each an image file, over a source image.</summary>
+    ''' <summary>The host's mask dialog: a source image and a list of masks over it, each an image file.</summary>
     Public Class FormMaskAdmin
         Inherits FormOkCancel
 
         Private m_kernel As CLMKernel
         Private m_masks As New List(Of String())
         Private m_saved As List(Of String())
+        Private m_savedSource As String
+        Private txtSource As New TextBox With {.Dock = DockStyle.Fill, .ReadOnly = True}
+        Private WithEvents butSource As New Button With {.Text = "Source...", .Dock = DockStyle.Right}
         Private lstMasks As New ListBox With {.Dock = DockStyle.Fill}
         Private WithEvents butAdd As New Button With {.Text = "Add...", .Dock = DockStyle.Top}
         Private m_openFile As New ClassOpenFile
@@ -170,6 +173,9 @@ Namespace LMWebCreatorKernelRes11
             Text = "Masks"
             Controls.Add(lstMasks)
             Controls.Add(butAdd)
+            Dim p As New Panel With {.Dock = DockStyle.Top, .Height = butSource.Height}
+            p.Controls.AddRange(New Control() {txtSource, butSource})
+            Controls.Add(p)
         End Sub
 
         Public Sub Init(ByVal k As CLMKernel)
@@ -198,11 +204,14 @@ Namespace LMWebCreatorKernelRes11
 
         Protected Overrides Sub OnShown(ByVal e As EventArgs)
             m_saved = New List(Of String())(m_masks)
+            m_savedSource = Source
+            txtSource.Text = Source
             MyBase.OnShown(e)
         End Sub
 
         Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
             If DialogResult <> DialogResult.OK AndAlso m_saved IsNot Nothing Then
+                Source = m_savedSource
                 ClearMasks()
                 For Each m As String() In m_saved
                     PushMask(m(0), m(1))
@@ -214,6 +223,14 @@ Namespace LMWebCreatorKernelRes11
         Private Sub butAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butAdd.Click
             Dim f As String = m_openFile.GetImageFile(Me, "", True)
             If f <> "" Then PushMask(Path.GetFileNameWithoutExtension(f), f)
+        End Sub
+
+        Private Sub butSource_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butSource.Click
+            Dim f As String = m_openFile.GetImageFile(Me, Source, True)
+            If f <> "" Then
+                Source = f
+                txtSource.Text = f
+            End If
         End Sub
     End Class
 
