@@ -13,6 +13,7 @@ Module Host
     Private m_lang As String
     Private m_form As Form
     Private m_tab As TabMenuSystem
+    Private m_grid As New PropertyGrid With {.Dock = DockStyle.Right, .Width = 300}
 
     ''' <summary>Host.exe [site folder] [menu file] [language]</summary>
     <STAThread>
@@ -23,7 +24,12 @@ Module Host
         m_kernel = New CLMKernel With {.ScnPath = Path.GetFullPath(site).TrimEnd("/"c) & "/", .Language = m_lang}
         m_kernel.Gadgets.Add(1, "Search box")
         m_kernel.Gadgets.Add(2, "Visitor counter")
-        AddHandler m_kernel.Reflected, Sub(name) PrintMenu("reflected " & name)
+        ' Printed once the plug-in's handler has finished, so that the printout shows the whole change.
+        AddHandler m_kernel.Reflected,
+            Sub(name) m_form.BeginInvoke(Sub()
+                                             PrintMenu("reflected " & name)
+                                             m_grid.Refresh()
+                                         End Sub)
 
         m_menu = New CLMMenuSystem(m_kernel) With {.ObjectName = "Menu1"}
         m_menu.LoadTemplate(FirstLibraryTemplate())
@@ -34,8 +40,7 @@ Module Host
         Reflection.Assembly.Load("LMWebCreatorMenuSystemRes11")
         Dim plugin As Object = CreateObject("LMWebCreatorMenuSystemRes11.NETComClass")
         plugin.SetObject(m_menu)
-        Dim grid As New PropertyGrid With {.Dock = DockStyle.Right, .Width = 300}
-        plugin.Init(m_kernel, grid)
+        plugin.Init(m_kernel, m_grid)
 
         m_form = New Form With {.Text = "Menu host: " & m_kernel.ScnPath, .Size = New Size(1000, 700)}
         Dim butMenu As New Button With {.Text = "Menu...", .Dock = DockStyle.Top}
@@ -45,10 +50,10 @@ Module Host
                 PrintMenu("after ModifyDialog")
                 ' The editor's tree root is shared, so the dialog took it over: a new panel reads it anew.
                 DockPanel()
-                grid.Refresh()
+                m_grid.Refresh()
             End Sub
         AddHandler m_form.FormClosed, Sub() PrintMenu("closed")
-        m_form.Controls.Add(grid)
+        m_form.Controls.Add(m_grid)
         m_form.Controls.Add(butMenu)
         DockPanel()
         PrintMenu("started")
@@ -60,7 +65,8 @@ Module Host
             m_form.Controls.Remove(m_tab)
             m_tab.Dispose()
         End If
-        m_tab = New TabMenuSystem(m_menu, m_lang) With {.Dock = DockStyle.Fill}
+        ' The panel takes a .NET culture name: the builder's own "cht-TW" is "zh-TW" there.
+        m_tab = New TabMenuSystem(m_menu, If(m_lang = "cht-TW", "zh-TW", m_lang)) With {.Dock = DockStyle.Fill}
         m_form.Controls.Add(m_tab)
         m_tab.BringToFront()
     End Sub
@@ -94,7 +100,8 @@ Module Host
     Private Sub PrintMenu(ByVal reason As String)
         Dim t As CLMMenuTemplate = Nothing
         m_menu.GetTemplate(t)
-        Console.WriteLine("-- {0}: {1}, template ""{2}"" ({3})", reason, m_menu.ObjectName, t.TemplateName, t.TemplateFilename)
+        Console.WriteLine("-- {0}: {1}, template ""{2}"" ({3}), undo count {4}, ForceSave {5}", reason, m_menu.ObjectName,
+                          t.TemplateName, t.TemplateFilename, m_kernel.UndoCount, m_kernel.ForceSave)
         Dim n As Integer
         m_menu.GetMenuSystemItemsCount(n)
         For i As Integer = 0 To n - 1
