@@ -167,13 +167,13 @@ Public Class FormMenuSystem2
             If (VBHelpers.IsExternalLink(b.LinkTo)) Then
                 txtLink.Text = b.LinkTo
             End If
-            If UCase(Mid(b.LinkTo, Len(b.LinkTo) - 3, 3)) = "PAG" Then
+            If UCase(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "PAG" Then
                 txtLink.Text = b.LinkTo
             End If
-            If UCase(Mid(b.LinkTo, Len(b.LinkTo) - 3, 3)) = "EXE" Then
+            If UCase(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "EXE" Then
                 txtLink.Text = b.LinkTo
             End If
-            If UCase(Mid(b.LinkTo, Len(b.LinkTo) - 3, 3)) = "COM" Then
+            If UCase(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "COM" Then
                 txtLink.Text = b.LinkTo
             End If
             ' If no gadget has a matching ID, name stays Nothing and only "GADGET : " is shown.

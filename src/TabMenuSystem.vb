@@ -93,9 +93,9 @@ Partial Public Class TabMenuSystem
             If UCase$(Mid$(b.LinkTo, 1, 8)) = "#ANCHOR_" Then txtLink.Text = b.LinkTo
             If UCase$(Mid$(b.LinkTo, 1, 11)) = "JAVASCRIPT:" Then txtLink.Text = b.LinkTo
             If VBHelpers.IsExternalLink(b.LinkTo) Then txtLink.Text = b.LinkTo
-            If UCase$(Mid$(b.LinkTo, Len(b.LinkTo) - 3, 3)) = "PAG" Then txtLink.Text = b.LinkTo
-            If UCase$(Mid$(b.LinkTo, Len(b.LinkTo) - 3, 3)) = "EXE" Then txtLink.Text = b.LinkTo
-            If UCase$(Mid$(b.LinkTo, Len(b.LinkTo) - 3, 3)) = "COM" Then txtLink.Text = b.LinkTo
+            If UCase$(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "PAG" Then txtLink.Text = b.LinkTo
+            If UCase$(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "EXE" Then txtLink.Text = b.LinkTo
+            If UCase$(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "COM" Then txtLink.Text = b.LinkTo
             ' Gadget links show the gadget's name from the kernel list. If no ID matches, gg is
             ' Nothing and the text becomes "GADGET : ".
             If UCase$(Mid$(b.LinkTo, 1, 6)) = "GADGET" And b.GadgetID > 0 Then

@@ -1,9 +1,9 @@
 Public Class LinkTests
-    Private Shared ReadOnly s_expected As String() = {"mailto:me@example.org", "http://example.org", "home.pag#ANCHOR_top", "GADGET : Counter", "somewhere"}
+    Private Shared ReadOnly s_expected As String() = {"mailto:me@example.org", "http://example.org", "home.pag#ANCHOR_top", "GADGET : Counter", "/"}
 
     Private Shared Function LinkMenu() As CLMMenuSystem
         Dim menu As CLMMenuSystem = NewMenu("0|Mail|mailto:me@example.org", "0|Web|http://example.org", "0|Page|home.pag",
-                                            "0|Gadget|GADGET", "0|Other|somewhere")
+                                            "0|Gadget|GADGET", "0|Other|/")
         Dim kernel As CLMKernel = Nothing
         menu.GetKernel(kernel)
         kernel.Gadgets.Add(1, "Search box")
