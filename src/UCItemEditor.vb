@@ -40,6 +40,7 @@ Public Class UCItemEditor
         Public children As New Collection()
 
         Private mouseDown As Boolean = False
+        Private mouseDownAt As Point
         Private dragOver As Boolean = False
 
         ''' <summary>
@@ -388,6 +389,7 @@ Public Class UCItemEditor
         Private Sub m_panel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_panel.MouseDown
 
             mouseDown = True
+            mouseDownAt = e.Location
             m_panel.Invalidate()
 
         End Sub
@@ -477,10 +479,13 @@ Public Class UCItemEditor
 
         Private Sub m_panel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_panel.MouseMove
 
-            ' Any move with the button held starts a drag; placeholders cannot be dragged. The
-            ' itemID as text is what DragEnter and DragDrop check.
-            If mouseDown AndAlso Not bidon Then
+            ' A move with the button held past the system's drag size starts a drag; a smaller one
+            ' stays a click. Placeholders cannot be dragged. The itemID as text is what DragEnter
+            ' and DragDrop check. The drag ends with the button's release, which MouseUp then never
+            ' sees, so the press is over once the drag starts.
+            If mouseDown AndAlso Not bidon AndAlso (Math.Abs(e.X - mouseDownAt.X) > SystemInformation.DragSize.Width \ 2 OrElse Math.Abs(e.Y - mouseDownAt.Y) > SystemInformation.DragSize.Height \ 2) Then
 
+                mouseDown = False
                 Dim dobj As New DataObject()
                 dobj.SetData(DataFormats.Text, False, itemID)
                 m_panel.DoDragDrop(dobj, DragDropEffects.Move)

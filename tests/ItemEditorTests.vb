@@ -38,6 +38,23 @@ Public Class ItemEditorTests
     End Sub
 
     <Fact>
+    Sub APressThatMovesLessThanTheDragSizeIsStillAClick()
+        Dim edited As UCItemEditor = Editor(NewMenu("0|Home", "0|Contact"))
+        ' Real mouse events, through xdotool. Earlier tests' editors, left open, throw on their own queued events: ignored.
+        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
+                                                               End Sub
+        AddHandler Application.ThreadException, ignore
+        Dim at As Point = Item(1).m_panel.PointToScreen(New Point(5, 5))
+        Process.Start("xdotool", String.Format("mousemove {0} {1} mousedown 1 mousemove {2} {1} mouseup 1", at.X, at.Y, at.X + 1)).WaitForExit()
+        Dim until As Date = Now.AddSeconds(3)
+        While edited.mis_edit Is Nothing AndAlso Now < until
+            Application.DoEvents()
+        End While
+        RemoveHandler Application.ThreadException, ignore
+        Assert.Same(Item(1), edited.mis_edit)
+    End Sub
+
+    <Fact>
     Sub AClickInTheDeleteStripRemovesTheItemWithItsBranch()
         Dim menu As CLMMenuSystem = NewMenu("0|Home", "1|News", "0|Contact")
         Editor(menu)
