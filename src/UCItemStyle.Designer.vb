@@ -9,6 +9,7 @@ Partial Class UCItemStyle
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing Then frmBack.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -496,21 +496,21 @@ Public Structure LOGFONT
 
         s.backColor = UCLibColorBackground.Couleur
 
-        ' Plain paths are written first. Any slot with masks is then overwritten with the mask
-        ' form's Source, which replaces the "(Composite Mask)" label text.
+        ' Plain paths are written first. Any slot with masks, or showing the "(Composite Mask)"
+        ' label, is then overwritten with the mask form's Source, so the label is never stored.
         s.SetBackImage(0, txtBmpBack.Text)
         s.SetBackImage(1, txtBmpFirst.Text)
         s.SetBackImage(2, txtBmpLast.Text)
 
-        If frmBack.GetMaskCount > 0 Then
+        If frmBack.GetMaskCount > 0 Or txtBmpBack.Text = "(Composite Mask)" Then
             s.SetBackImage(0, frmBack.Source)
         End If
 
-        If frmBackStart.GetMaskCount > 0 Then
+        If frmBackStart.GetMaskCount > 0 Or txtBmpFirst.Text = "(Composite Mask)" Then
             s.SetBackImage(1, frmBackStart.Source)
         End If
 
-        If frmBackEnd.GetMaskCount > 0 Then
+        If frmBackEnd.GetMaskCount > 0 Or txtBmpLast.Text = "(Composite Mask)" Then
             s.SetBackImage(2, frmBackEnd.Source)
         End If
 
@@ -538,8 +538,6 @@ Public Structure LOGFONT
             frmBackEnd.GetMask(iIndex, maskPath, maskName)
             s.AddMask(2, maskName, maskPath)
         Next
-
-        frmBack.Dispose()
 
     End Sub
     Private Sub CommitBorderPanelValues()

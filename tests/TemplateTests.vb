@@ -139,6 +139,20 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
+    Sub TheMaskDialogOpensAfterACommitAndItsLabelIsNeverStored()
+        Dim style As New CLMItemSubStyle
+        style.SetBackImage(0, "back.png")
+        Dim u As UCItemStyle = Editing(style)
+        For Each round As Integer In {1, 2}
+            WhenShown(Of LMWebCreatorKernelRes11.FormMaskAdmin)(Sub(f) f.DialogResult = DialogResult.OK)
+            Click(u, "butBackMask")
+            Assert.Equal("(Composite Mask)", Control(Of TextBox)(u, "txtBmpBack").Text)
+            u.CommitControlValues()
+            Assert.Equal("back.png", style.GetBackImage(0))
+        Next
+    End Sub
+
+    <Fact>
     Sub TheThreeMaskSlotsAreCommittedInOrder()
         Dim style As New CLMItemSubStyle
         Dim masks As String() = {"a b", "c", "d e f"}
