@@ -173,10 +173,8 @@ Partial Public Class FormSelectMenu
 
                     cat.Filename = libfilename
                     cat.Thumbnail = global_thumb_filename
-                    ' Each file that reaches its template block replaces cat, list included.
-                    ' default.lml is read first, so any later file that gets this far replaces
-                    ' its templates.
-                    cat.ListObjects = New Collection
+                    ' Each file that reaches its template block replaces cat's name and
+                    ' thumbnail, and adds its templates after those of the files read before.
 
                     ' After the block marker, each entry is a description line, a path line
                     ' and a thumbnail line, then one more line. If that line is "}" the list
@@ -330,6 +328,7 @@ Partial Public Class FormSelectMenu
                     regkey.SetValue("X", Me.Location.X)
                     regkey.SetValue("Y", Me.Location.Y)
                 End If
+                regkey.Close()
             End If
         End If
     End Function 'SaveWindowState
@@ -358,6 +357,7 @@ Partial Public Class FormSelectMenu
             Dim defY As Int32 = Me.Location.Y
             Me.Location = New Point(CType(regkey.GetValue("X", defX), Int32), CType(regkey.GetValue("Y", defY), Int32))
             Me.WindowState = CType(regkey.GetValue("WindowState", FormWindowState.Normal), FormWindowState)
+            regkey.Close()
             ForceOnScreen(Me)
             m_loadingReg = False
         End If

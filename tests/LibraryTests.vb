@@ -21,6 +21,8 @@ Public Class LibraryTests
                           "NULL" & vbLf & "Lib\Grey.lmt" & vbLf & "Lib\Grey.png" & vbLf & "-" & vbLf & "Last one" & vbLf & "Lib\Last.lmt" & vbLf)
         File.WriteAllText(Path.Combine(m_lib, "other.lml"), "Description {" & vbLf & "Other" & vbLf & "MenuTemplates" & vbLf & "Read_Only" & vbLf & "}" & vbLf &
                           "Templates {" & vbLf & "Other" & vbLf & "Lib\Blue.lmt" & vbLf & "Lib\Blue.png" & vbLf & "}" & vbLf)
+        File.WriteAllText(Path.Combine(m_lib, "more.lml"), "Description {" & vbLf & "More" & vbLf & "MenuTemplates" & vbLf & "Read_Only" & vbLf & "}" & vbLf &
+                          "MenuTemplates {" & vbLf & "More blue" & vbLf & "Lib\Blue.lmt" & vbLf & "Lib\Blue.png" & vbLf & "}" & vbLf)
         m_menu.GetKernel(m_kernel)
         m_kernel.RegKeyBase = m_key
     End Sub
@@ -42,7 +44,7 @@ Public Class LibraryTests
         Dim f As New FormSelectMenu(m_kernel, Path.Combine(m_lib, "Grey.lmt"))
         Dim list As ListBox = Opened(f)
         Dim entries As List(Of FormSelectMenu.LibTemplate) = list.Items.Cast(Of FormSelectMenu.LibTemplate)().ToList()
-        Assert.Equal({"Blue bar", "", "Last one"}, entries.Select(Function(t) t.Description))
+        Assert.Equal({"Blue bar", "", "Last one", "More blue"}, entries.Select(Function(t) t.Description))
         Assert.Equal(Path.Combine(m_lib, "Blue.png"), entries(0).Thumb)
         Assert.Null(entries(2).Thumb)
         Assert.Equal(1, list.SelectedIndex)
