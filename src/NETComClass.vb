@@ -53,6 +53,7 @@ Imports System.Windows.Forms.Design
 
     Public Overloads Function SetObject(ByRef obj As System.Object) As Boolean
         SetObjectBase(obj)
+        SetObject = True
     End Function
 
 

@@ -39,7 +39,7 @@ Module Plugin
     Function NewPlugin(ByVal menu As CLMMenuSystem, Optional ByVal grid As PropertyGrid = Nothing) As Object
         Reflection.Assembly.Load("LMWebCreatorMenuSystemRes11")
         Dim p As Object = CreateObject("LMWebCreatorMenuSystemRes11.NETComClass")
-        p.SetObject(menu)
+        Assert.True(p.SetObject(menu))
         Dim kernel As CLMKernel = Nothing
         menu.GetKernel(kernel)
         p.Init(kernel, grid)
