@@ -136,6 +136,7 @@ Public Class FormMenuSystem2
             txtTemplate.Text = m_template.TemplateName
 
         End If
+        f.Dispose()
 
     End Sub
 
@@ -264,7 +265,7 @@ Public Class FormMenuSystem2
 
             txtTemplate.Text = m_ResMan.GetString("RES_CUSTOM_STYLE")
         End If
-
+        i.Dispose()
 
     End Sub
 
@@ -350,7 +351,8 @@ Public Class FormMenuSystem2
             ' The scroll position is kept across ReajustScrollbars, which may reset it.
             p = Me.SplitContainer1.Panel1.AutoScrollPosition
             Me.UcItemEditor1.ReajustScrollbars()
-            Me.SplitContainer1.Panel1.AutoScrollPosition = p
+            ' The getter reads the position back negative; the setter takes it positive.
+            Me.SplitContainer1.Panel1.AutoScrollPosition = New Point(-p.X, -p.Y)
 
         Catch
         End Try

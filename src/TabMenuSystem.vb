@@ -78,6 +78,7 @@ Partial Public Class TabMenuSystem
             txtTemplate.Text = m_template.TemplateName
             m_kernel.ReflectPropertyChange(m_menusystem.ObjectName)
         End If
+        frm.Dispose()
     End Sub
 
 #End Region
@@ -135,7 +136,6 @@ Partial Public Class TabMenuSystem
             fg.SetKernelBranch(m_kernel, m_bedit)
             Dim frm As Form = Application.OpenForms().Item(0)
             If fg.ShowDialog(frm) = DialogResult.OK Then
-                m_kernel.PushUndoModifyObject(m_menusystem, False)
                 UpdateMenuElement()
                 RefreshLink(m_bedit)
             End If
@@ -179,6 +179,7 @@ Partial Public Class TabMenuSystem
             ' Marks the project as needing a save, since the template file changed on disk.
             m_kernel.ForceSave = True
         End If
+        frm.Dispose()
     End Sub
     Private Sub butCustomize_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butCustomize.Click
     End Sub
@@ -226,7 +227,7 @@ Partial Public Class TabMenuSystem
         Try
             Dim ppt As Drawing.Point = SplitContainer1.Panel1.AutoScrollPosition
             UcItemEditor1.ReajustScrollbars()
-            SplitContainer1.Panel1.AutoScrollPosition = ppt
+            SplitContainer1.Panel1.AutoScrollPosition = New Drawing.Point(-ppt.X, -ppt.Y)
         Catch
 
         End Try

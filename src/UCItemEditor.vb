@@ -244,7 +244,10 @@ Public Class UCItemEditor
             If bidon Then Return minW
             Dim capt As String = caption
             If caption = "" Then capt = itemID
-            Dim textW As Integer = m_g.MeasureString(capt, New Font(m_mainpanel.Font, FontStyle.Bold), 0).Width + 30
+            Dim textW As Integer
+            Using boldFont As New Font(m_mainpanel.Font, FontStyle.Bold)
+                textW = m_g.MeasureString(capt, boldFont, 0).Width + 30
+            End Using
             If textW > minW Then minW = textW
             Return minW
 
@@ -573,9 +576,9 @@ Public Class UCItemEditor
             ' If the editor grew, scroll to the new edge; growth in width wins over growth in
             ' height.
             If dw > 0 Then
-                m_editor.m_container.AutoScrollPosition = New System.Drawing.Point(m_editor.Width, p.Y)
+                m_editor.m_container.AutoScrollPosition = New System.Drawing.Point(m_editor.Width, -p.Y)
             Else
-                If dh > 0 Then m_editor.m_container.AutoScrollPosition = New System.Drawing.Point(p.X, m_editor.Height)
+                If dh > 0 Then m_editor.m_container.AutoScrollPosition = New System.Drawing.Point(-p.X, m_editor.Height)
             End If
             m_editor.RaiseNeedsRefreshEvent()
 

@@ -372,10 +372,10 @@ Public Structure LOGFONT
         If frmBackEnd.GetMaskCount() > n Then n = CInt(frmBackEnd.GetMaskCount())
 
         If n Then
-            UcLibColorCombo2.Visible = n > 0
+            UcLibColorCombo1.Visible = n > 0
             UcLibColorCombo2.Visible = n > 1
         Else
-            UcLibColorCombo2.Visible = False
+            UcLibColorCombo1.Visible = False
             UcLibColorCombo2.Visible = False
         End If
 
