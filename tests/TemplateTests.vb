@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class TemplateTests
-    Private Shared ReadOnly s_dpi As Single = Graphics.FromHwnd(IntPtr.Zero).DpiY
+    Private Shared ReadOnly s_dpi As Single = New Control().CreateGraphics().DpiY
 
     Private Shared Function FontOf(ByVal s As CLMItemSubStyle) As Integer()
         Dim h, w, esc, ori, weight As Integer, it, ul, so, cs, op, cp, q, pf As Byte, face As String = Nothing
