@@ -187,12 +187,10 @@ Public Class FormMenuSystem2
                 Next
                 txtLink.Text = "GADGET : " & name
             End If
-            Dim l As String
-            l = b.LinkTo
-            l = l.ToLower()
+            Dim lowerLink As String = b.LinkTo.ToLower()
             ' Checks run in order and later matches overwrite earlier ones. A .pag link whose
             ' parameter is an anchor is shown with the anchor appended.
-            If UCase(Mid(b.Parameter, 1, 8)) = "#ANCHOR_" And l.EndsWith(".pag") Then
+            If UCase(Mid(b.Parameter, 1, 8)) = "#ANCHOR_" And lowerLink.EndsWith(".pag") Then
                 txtLink.Text = b.LinkTo & b.Parameter
             End If
 
@@ -206,7 +204,7 @@ Public Class FormMenuSystem2
 
     '''-------------------------------------------------------------------------
     ''' <summary>
-    '''     Selecte the link for the current branch.
+    '''     Select the link for the current branch.
     ''' </summary>
     '''-------------------------------------------------------------------------
     Private Sub butLink_Click(sender As System.Object, e As System.EventArgs) Handles butLink.Click
@@ -237,24 +235,24 @@ Public Class FormMenuSystem2
     '''-------------------------------------------------------------------------
     Private Sub butCustomizeTemplate_Click(sender As System.Object, e As System.EventArgs) Handles butCustomizeTemplate.Click
 
-        Dim i As FormMenuTemplate
-        i = New FormMenuTemplate(Me.m_template, m_kernel)
+        Dim f As FormMenuTemplate
+        f = New FormMenuTemplate(Me.m_template, m_kernel)
 
-        i.ShowDialog(Me)
-        If i.DialogResult = Windows.Forms.DialogResult.OK Then
+        f.ShowDialog(Me)
+        If f.DialogResult = Windows.Forms.DialogResult.OK Then
             Dim scnHandle As Integer
-            Dim strX As String
+            Dim strFolder As String
             ' A template outside the scene folder is never overwritten. A copy goes to the scene's
             ' MenuTemplates folder under the first free name. For example, if CustomMenu001.LMT
             ' exists, it becomes CustomMenu002.LMT.
             If Me.m_template.TemplateFilename.Contains(m_kernel.ScnPath) = False Then
-                strX = m_kernel.ScnPath + "MenuTemplates/"
-                System.IO.Directory.CreateDirectory(strX)
+                strFolder = m_kernel.ScnPath + "MenuTemplates/"
+                System.IO.Directory.CreateDirectory(strFolder)
                 Dim ix As Integer = 1
                 Dim strFileName As String = ""
                 Do
                     ' Format pads to three digits, so 7 gives "007".
-                    strFileName = strX + "CustomMenu" + Format(ix, "000") + ".LMT"
+                    strFileName = strFolder + "CustomMenu" + Format(ix, "000") + ".LMT"
                     ix = ix + 1
                 Loop While IO.File.Exists(strFileName)
                 Me.m_template.TemplateFilename = strFileName
@@ -265,7 +263,7 @@ Public Class FormMenuSystem2
 
             txtTemplate.Text = m_ResMan.GetString("RES_CUSTOM_STYLE")
         End If
-        i.Dispose()
+        f.Dispose()
 
     End Sub
 

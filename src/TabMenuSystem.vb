@@ -19,7 +19,7 @@ Partial Public Class TabMenuSystem
     ''' <summary>
     ''' lang must be a culture name with a region part, for example "it-IT". It sets this thread's
     ''' culture before InitializeComponent so localized resources load in that language. It is then
-    ''' split into lang "it" and slang "IT", and a value with no hyphen makes dumm(1) throw.
+    ''' split into lang "it" and slang "IT", and a value with no hyphen makes langParts(1) throw.
     ''' </summary>
     Public Sub New(ByRef menusystem As LMHypMenuSystemWRP11.CLMMenuSystem, ByVal lang As String)
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(lang)
@@ -28,12 +28,12 @@ Partial Public Class TabMenuSystem
         InitializeComponent()
         ' m_kernel must be fetched first, because SetMenuSystem and LMInitControls both depend on
         ' it.
-        CType(menusystem, LMHypMenuSystemWRP11.CLMMenuSystem).GetKernel(m_kernel)
+        menusystem.GetKernel(m_kernel)
         m_panel = SplitContainer1.Panel1
         SetMenuSystem(menusystem)
-      Dim dumm() As String = lang.Split("-"c)
-        me.lang = dumm(0)
-        slang = dumm(1)
+      Dim langParts() As String = lang.Split("-"c)
+        me.lang = langParts(0)
+        slang = langParts(1)
         Call VBHelpers.LMInitControls(Me.Controls, m_kernel)
         ' Runs the resize logic once so the scrollbars match the initial layout.
         m_panel_SizeChanged(Nothing, Nothing)
@@ -42,7 +42,7 @@ Partial Public Class TabMenuSystem
 #Region " Menu Selection "
     Private Sub SetMenuSystem(ByRef menusystem As LMHypMenuSystemWRP11.CLMMenuSystem)
         m_menusystem = menusystem
-        CType(m_menusystem, LMHypMenuSystemWRP11.CLMMenuSystem).GetTemplate(m_template)
+        m_menusystem.GetTemplate(m_template)
         txtTemplate.Text = m_template.TemplateName
         UcItemEditor1.Init(m_menusystem, SplitContainer1.Panel1)
         ' Stays disabled until an item is selected. SelectionChanged turns it back on.
@@ -68,8 +68,8 @@ Partial Public Class TabMenuSystem
 #Region " Template "
     Private Sub btnSelFromLib_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelFromLib.Click
         Dim frm As FormSelectMenu = New FormSelectMenu(m_kernel, m_template.TemplateFilename)
-        Dim frmm As Form = Application.OpenForms().Item(0)
-        frm.ShowDialog(frmm)
+        Dim ownerForm As Form = Application.OpenForms().Item(0)
+        frm.ShowDialog(ownerForm)
         If frm.DialogResult = DialogResult.OK Then
             ' The snapshot must come before LoadTemplate so undo can restore the previous
             ' template.
@@ -97,23 +97,22 @@ Partial Public Class TabMenuSystem
             If UCase$(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "PAG" Then txtLink.Text = b.LinkTo
             If UCase$(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "EXE" Then txtLink.Text = b.LinkTo
             If UCase$(Microsoft.VisualBasic.Right(b.LinkTo, 3)) = "COM" Then txtLink.Text = b.LinkTo
-            ' Gadget links show the gadget's name from the kernel list. If no ID matches, gg is
-            ' Nothing and the text becomes "GADGET : ".
+            ' Gadget links show the gadget's name from the kernel list. If no ID matches,
+            ' gadgetName is Nothing and the text becomes "GADGET : ".
             If UCase$(Mid$(b.LinkTo, 1, 6)) = "GADGET" And b.GadgetID > 0 Then
                 Dim gid() As Integer
                 Dim gname() As String
-                Dim gg As String
+                Dim gadgetName As String
                 m_kernel.GetListGadget(gid, gname)
                 For i As Integer = 0 To UBound(gid)
-                    If gid(i) = b.GadgetID Then gg = gname(i)
+                    If gid(i) = b.GadgetID Then gadgetName = gname(i)
                 Next
-                txtLink.Text = "GADGET : " & gg
+                txtLink.Text = "GADGET : " & gadgetName
             End If
-            Dim dum As String = b.LinkTo
-            dum = dum.ToLower()
+            Dim lowerLink As String = b.LinkTo.ToLower()
             ' Appends an anchor stored in Parameter to a page link, e.g. "home.pag" and
             ' "#ANCHOR_top" give "home.pag#ANCHOR_top".
-            If UCase$(Mid$(b.Parameter, 1, 8)) = "#ANCHOR_" And dum.EndsWith(".pag") Then
+            If UCase$(Mid$(b.Parameter, 1, 8)) = "#ANCHOR_" And lowerLink.EndsWith(".pag") Then
 
                 txtLink.Text = b.LinkTo & b.Parameter
 
@@ -134,8 +133,8 @@ Partial Public Class TabMenuSystem
             ' The dialog edits m_bedit, a copy. The item changes only when UpdateMenuElement
             ' copies it back.
             fg.SetKernelBranch(m_kernel, m_bedit)
-            Dim frm As Form = Application.OpenForms().Item(0)
-            If fg.ShowDialog(frm) = DialogResult.OK Then
+            Dim ownerForm As Form = Application.OpenForms().Item(0)
+            If fg.ShowDialog(ownerForm) = DialogResult.OK Then
                 UpdateMenuElement()
                 RefreshLink(m_bedit)
             End If
@@ -149,8 +148,8 @@ Partial Public Class TabMenuSystem
 
     Private Sub butCustomizeTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCustomizeTemplate.Click
         Dim frm As FormMenuTemplate = New FormMenuTemplate(m_template, m_kernel)
-        Dim frmm As Form = Application.OpenForms().Item(0)
-        frm.ShowDialog(frmm)
+        Dim ownerForm As Form = Application.OpenForms().Item(0)
+        frm.ShowDialog(ownerForm)
         If frm.DialogResult = DialogResult.OK Then
 
             ' A template outside the project folder is saved as a new file inside it, so the
@@ -171,9 +170,9 @@ Partial Public Class TabMenuSystem
                 m_template.TemplateName = m_ResMan.GetString("RES_CUSTOM_STYLE")
 
             End If
-            Dim frma As Integer
-            m_kernel.GetObjectWrapped(frma)
-            m_template.SaveToDisk(frma)
+            Dim scnHandle As Integer
+            m_kernel.GetObjectWrapped(scnHandle)
+            m_template.SaveToDisk(scnHandle)
             txtTemplate.Text = m_ResMan.GetString("RES_CUSTOM_STYLE")
             m_kernel.ReflectSizeChange(m_menusystem.ObjectName)
             ' Marks the project as needing a save, since the template file changed on disk.
@@ -212,7 +211,7 @@ Partial Public Class TabMenuSystem
     End Sub
 #End Region
 
-    Private Sub FormMenuSystem2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub TabMenuSystem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
         End Select
     End Sub
