@@ -12,11 +12,6 @@ Public Class UCItemEditor
     Friend Event SelectionChanged(ByRef oldsel As MIstruct, ByRef newsel As MIstruct)
     Friend Event NeedsRefresh()
 
-    <System.Runtime.InteropServices.StructLayout(System.Runtime.InteropServices.LayoutKind.Sequential)> Private Structure POINTAPI
-        Dim X As Integer
-        Dim Y As Integer
-    End Structure
-
     ''' <summary>
     ''' One node of the edited menu. root holds the top-level items; bidon marks an add placeholder.
     ''' Each non-root node owns one panel on the shared drawing panel.
@@ -168,11 +163,11 @@ Public Class UCItemEditor
             Else
                 Dim xx As Integer = 3
                 If parent Is root Then
-                    Dim i As MIstruct
-                    For Each i In root.children
-                        If i Is Me Then Exit For
-                        xx = xx + i.W
-                    Next i
+                    Dim mi As MIstruct
+                    For Each mi In root.children
+                        If mi Is Me Then Exit For
+                        xx = xx + mi.W
+                    Next mi
                 Else
                     Select Case Indentation()
                         Case 1
@@ -234,7 +229,7 @@ Public Class UCItemEditor
         ''' </summary>
         Public Function WMIN() As Integer
 
-            Dim minW As String = 0
+            Dim minW As Integer = 0
             If bidon Then minW = 75
             If Not (parent Is Nothing) Then
                 If parent.parent Is root Then
@@ -319,10 +314,10 @@ Public Class UCItemEditor
             ' Step 1: the dragged item is found by itemID anywhere in the tree and detached. If it
             ' was a sibling of this item, it is already gone from parent.children before the
             ' rebuild below.
-            Dim m_moving As MIstruct = CutItem(root, e.Data.GetData(DataFormats.Text))
-            If m_moving Is Nothing Then
+            Dim moving As MIstruct = CutItem(root, e.Data.GetData(DataFormats.Text))
+            If moving Is Nothing Then
                 MsgBox("Item is nothing???")
-            ElseIf m_moving.itemID <> e.Data.GetData(DataFormats.Text) Then
+            ElseIf moving.itemID <> e.Data.GetData(DataFormats.Text) Then
                 MsgBox("Item does not match??? expected: " & itemID & " but got: " & e.Data.GetData(DataFormats.Text))
             End If
 
@@ -332,8 +327,8 @@ Public Class UCItemEditor
             For Each mi As MIstruct In parent.children
                 'si on a créé un objet sous lui-même, on le gère (l'infini est commun en maths)
                 If mi.itemID = itemID Then
-                    temp.Add(m_moving)
-                    m_moving.parent = parent
+                    temp.Add(moving)
+                    moving.parent = parent
                 End If
                 temp.Add(mi)
             Next mi
@@ -451,14 +446,7 @@ Public Class UCItemEditor
         ''' </summary>
         Private Function InsideDeleteButton() As Boolean
 
-            Dim mpt As POINTAPI
-            mpt = New POINTAPI
-            mpt.X = m_panel.Width - 18
-            mpt.Y = 0
-
-            Dim screenPoint As Point = m_panel.PointToScreen(New Point(mpt.X, mpt.Y))
-            mpt.X = screenPoint.X
-            mpt.Y = screenPoint.Y
+            Dim mpt As Point = m_panel.PointToScreen(New Point(m_panel.Width - 18, 0))
 
             If Control.MousePosition.X >= mpt.X And Control.MousePosition.X <= mpt.X + 18 _
                 And Control.MousePosition.Y >= mpt.Y And Control.MousePosition.Y <= mpt.Y + m_panel.Height Then
@@ -530,17 +518,17 @@ Public Class UCItemEditor
                 bidon = False
                 itemID = GenerateID()
                 Invalidate()
-                Dim ncom As New MIstruct(m_editor, m_editor.panDraw, parent, Nothing)
-                parent.children.Add(ncom)
-                ncom.Invalidate()
-                ncom.m_panel.Visible = True
-                ncom.m_panel.BringToFront()
+                Dim placeholder As New MIstruct(m_editor, m_editor.panDraw, parent, Nothing)
+                parent.children.Add(placeholder)
+                placeholder.Invalidate()
+                placeholder.m_panel.Visible = True
+                placeholder.m_panel.BringToFront()
                 If children.Count = 0 Then
-                    ncom = New MIstruct(m_editor, m_editor.panDraw, Me, Nothing)
-                    children.Add(ncom)
-                    ncom.Invalidate()
-                    ncom.m_panel.Visible = True
-                    ncom.m_panel.BringToFront()
+                    placeholder = New MIstruct(m_editor, m_editor.panDraw, Me, Nothing)
+                    children.Add(placeholder)
+                    placeholder.Invalidate()
+                    placeholder.m_panel.Visible = True
+                    placeholder.m_panel.BringToFront()
                 End If
                 Dim i As Integer
                 For i = 1 To parent.children.Count
@@ -697,30 +685,33 @@ Public Class UCItemEditor
 
         Dim mi As CLMMenuSystemItem
         m_menu.GetMenuSystemItem(rendu, mi)
-101:    Dim miMS As New MIstruct(Me, panDraw, parent, mi)
+ReadItem:
+        Dim miMS As New MIstruct(Me, panDraw, parent, mi)
         parent.children.Add(miMS)
         rendu = rendu + 1
-102:    If rendu < count Then
+NextItem:
+        If rendu < count Then
             'on est sensé avoir un item bidon entre temps
             m_menu.GetMenuSystemItem(rendu, mi)
             ' A sibling at the same level closes the current item's submenu with its placeholder,
             ' then loops back to read that sibling.
             If mi.Indentation = curindent Then
                 miMS.children.Add(New MIstruct(Me, panDraw, miMS, Nothing))
-                GoTo 101
+                GoTo ReadItem
             ElseIf mi.Indentation > curindent Then
                 ' A deeper item starts this item's submenu; after the recursion returns, the next
-                ' item is checked again at 102.
+                ' item is checked again at NextItem.
                 RecurseItems(rendu, count, curindent + 1, miMS)
             Else
-                ' A shallower item ends this level; 103 closes the current item's submenu before
-                ' returning to the caller.
-                GoTo 103
+                ' A shallower item ends this level; CloseSubmenu closes the current item's submenu
+                ' before returning to the caller.
+                GoTo CloseSubmenu
             End If
-            GoTo 102
+            GoTo NextItem
         End If
 
-103:    miMS.children.Add(New MIstruct(Me, panDraw, miMS, Nothing))
+CloseSubmenu:
+        miMS.children.Add(New MIstruct(Me, panDraw, miMS, Nothing))
 
     End Sub
 
