@@ -84,12 +84,10 @@ Public Structure LOGFONT
 
         'Loop thru the system fonts, adding the name of each font
         cboFontFace.SuspendLayout()
-        Dim str As String
-        Dim font As Object
+        Dim font As String
         For Each font In s_fonts
-            str = CType(font, String)
             ' Each instance fills its own combo from the shared list.
-            cboFontFace.Items.Add(str)
+            cboFontFace.Items.Add(font)
         Next
         cboFontFace.ResumeLayout()
     End Sub
@@ -101,11 +99,11 @@ Public Structure LOGFONT
             Return Me.panCheckNormalFont.Height > 0
         End Get
         Set(ByVal Value As Boolean)
-            Dim newHheight As Integer = 0
-            If Value Then newHheight = 20
-            Me.panCheckNormalFont.Height = newHheight
-            Me.panCheckNormalLook.Height = newHheight
-            Me.panCheckNormalBorder.Height = newHheight
+            Dim newHeight As Integer = 0
+            If Value Then newHeight = 20
+            Me.panCheckNormalFont.Height = newHeight
+            Me.panCheckNormalLook.Height = newHeight
+            Me.panCheckNormalBorder.Height = newHeight
             panCheckNormalFont.Enabled = Value
             panCheckNormalLook.Enabled = Value
             panCheckNormalBorder.Enabled = Value
@@ -313,14 +311,14 @@ Public Structure LOGFONT
            )
 
         cboFontFace.Text = lffont.lfFaceName
-        Dim nLogPixX As Integer
+        Dim nLogPixY As Integer
 
         Using screenGraphics As Graphics = Graphics.FromHwnd(IntPtr.Zero)
-            nLogPixX = screenGraphics.DpiY
+            nLogPixY = screenGraphics.DpiY
         End Using
         ' Stored height is negative pixels; points = -lfHeight * 72 / dpi, e.g. -16 at 96 dpi
         ' gives 12. A fractional result is shown as is, e.g. -13 at 96 dpi gives 9.75.
-        cboFontSize.Text = (-lffont.lfHeight * 72) / nLogPixX
+        cboFontSize.Text = (-lffont.lfHeight * 72) / nLogPixY
 
         ' Only a weight of exactly 700 shows as bold; 600 or 800 show unchecked, and committing
         ' writes back 700 or 0.
@@ -367,9 +365,9 @@ Public Structure LOGFONT
         ' alignez les masks
         Dim n As Integer
         ' n is the largest mask count across the three mask forms.
-        n = CInt(frmBack.GetMaskCount())
-        If frmBackStart.GetMaskCount() > n Then n = CInt(frmBackStart.GetMaskCount())
-        If frmBackEnd.GetMaskCount() > n Then n = CInt(frmBackEnd.GetMaskCount())
+        n = frmBack.GetMaskCount()
+        If frmBackStart.GetMaskCount() > n Then n = frmBackStart.GetMaskCount()
+        If frmBackEnd.GetMaskCount() > n Then n = frmBackEnd.GetMaskCount()
 
         If n Then
             UcLibColorCombo1.Visible = n > 0
@@ -577,15 +575,15 @@ Public Structure LOGFONT
     End Sub
 
     Public Sub FillLogfontStruct(ByRef lf As LOGFONT)
-        Dim nLogPixX As Integer
+        Dim nLogPixY As Integer
 
         Using screenGraphics As Graphics = Graphics.FromHwnd(IntPtr.Zero)
-            nLogPixX = screenGraphics.DpiY
+            nLogPixY = screenGraphics.DpiY
         End Using
         ' Reverse of the fill step: 12 points at 96 dpi gives -16. The Double is rounded into the
         ' Integer field, so 10 points gives -13. CDbl throws when the size box is empty or not a
         ' number.
-        lf.lfHeight = -CDbl(cboFontSize.Text) * nLogPixX / 72
+        lf.lfHeight = -CDbl(cboFontSize.Text) * nLogPixY / 72
 
         If (chkBold.Checked) Then
             lf.lfWeight = FW_BOLD
