@@ -28,7 +28,6 @@ Imports System.Windows.Forms.Design
 
     Public Sub New()
         MyBase.New()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(FormMenuSystem2))
     End Sub
 
     <System.ComponentModel.Browsable(False)> _
