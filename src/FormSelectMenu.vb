@@ -11,32 +11,32 @@ Imports LMHypKernelWrp11
 
 Partial Public Class FormSelectMenu
     Inherits System.Windows.Forms.Form
-    Private m_currentFilename As [String]
+    Private m_currentFilename As String
     Private m_blnInitDone As Boolean = False
     Private m_kernel As CLMKernel
 
     Public Class LibTemplate
-        Public Description As [String]
-        Public Filename As [String]
-        Public Thumb As [String]
-        Public ReadOnly Property Text() As [String]
+        Public Description As String
+        Public Filename As String
+        Public Thumb As String
+        Public ReadOnly Property Text() As String
             Get
                 Return Description
             End Get
         End Property
     End Class
     Public Class Categorie
-        Public name As [String]
+        Public name As String
         Public read_only As Boolean
         Public removable As Boolean
-        Public LibFilename As [String]
-        Public Filename As [String]
-        Public Thumbnail As [String]
+        Public LibFilename As String
+        Public Filename As String
+        Public Thumbnail As String
         Public ListObjects As New Collection
     End Class
     Public cat As New Categorie
     Public selectedTemplate As LibTemplate
-    Private apppath As [String]
+    Private apppath As String
     Private m_ResMan As Resources.ResourceManager = _
         New Resources.ResourceManager("LMWebCreatorMenuSystemRes11.strings", _
                                         Me.GetType.Assembly)
@@ -284,7 +284,7 @@ Partial Public Class FormSelectMenu
             Return True
 
         Else
-            If keyData = Keys.[Return] Then
+            If keyData = Keys.Return Then
                 butOK_Click(Nothing, Nothing)
                 Return True
             Else
@@ -402,7 +402,7 @@ Partial Public Class FormSelectMenu
         ' DrawBackground paints the selection highlight, so selected text is drawn in white to
         ' stay readable.
         If ((e.State And DrawItemState.Selected) <> 0) Then
-            e.Graphics.DrawString(item.Description, ListBox1.Font, Brushes.[White], e.Bounds.X + 325, e.Bounds.Y + 40)
+            e.Graphics.DrawString(item.Description, ListBox1.Font, Brushes.White, e.Bounds.X + 325, e.Bounds.Y + 40)
         Else
             e.Graphics.DrawString(item.Description, ListBox1.Font, Brushes.Black, e.Bounds.X + 325, e.Bounds.Y + 40)
         End If
